@@ -27,6 +27,25 @@ Partial Public Class Connect
     Private WithEvents MyButton As Microsoft.Office.Core.CommandBarButton
     Private WithEvents MenuButton As Microsoft.Office.Core.CommandBarButton
     Private WithEvents FileShareButton As Microsoft.Office.Core.CommandBarButton
+    ''Called by Outlook when the Add-in is loaded.
+    ''@param application: The Outlook Application object
+    ''@param addInInst: This Add-in's instance in Outlook
+    ''@see IDTExtensibility2.OnConnection
+    Public Sub OnConnection(ByVal application As Object, ByVal connectMode As Extensibility.ext_ConnectMode, ByVal addInInst As Object, ByRef custom As System.Array) Implements Extensibility.IDTExtensibility2.OnConnection
+        Connect.applicationObject = application
+        Me.addInInstance = addInInst
+        TrapInspector = New cInspector
+    End Sub
+
+    ''Called by Outlook when it has finished starting.
+    ''@param custom: Not used
+    ''@see IDTExtensibility2.OnStartupComplete
+    Public Sub OnStartupComplete(ByRef custom As System.Array) Implements Extensibility.IDTExtensibility2.OnStartupComplete
+
+        ''Nothing more to do: TrapInspector, made in OnConnection, already adds the buttons to each new mail.
+
+    End Sub
+
     ''Called by Outlook when this DLL is being shut down.
     ''@param custom: Not used
     ''@see IDTExtensibility2.OnBeginShutdown

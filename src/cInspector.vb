@@ -7,6 +7,15 @@ Public Class cInspector
     WithEvents oInspector As Outlook.Inspector
     WithEvents MyButton As Microsoft.Office.Core.CommandBarButton
     WithEvents MenuButton As Microsoft.Office.Core.CommandBarButton
+
+    Public Sub New()
+        oInspectors = Connect.applicationObject.Inspectors
+    End Sub
+
+    Private Sub MyButton_Click(ByVal Ctrl As Microsoft.Office.Core.CommandBarButton, ByRef CancelDefault As Boolean) Handles MyButton.Click, MenuButton.Click
+        Connect.ButtonClicked()
+    End Sub
+
     Private Sub oInspectors_NewInspector(ByVal Inspector As Microsoft.Office.Interop.Outlook.Inspector) Handles oInspectors.NewInspector
         On Error Resume Next
         If Inspector.CurrentItem.Class <> OlObjectClass.olMail Then Exit Sub

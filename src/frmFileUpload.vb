@@ -4,6 +4,7 @@ Public Class frmFileUpload
 
     Private UploadCancelled As Boolean = False
     Private TotalSize As Long = 0
+    Private sListTitle As String = ""
 
 #Region "File Menu Options"
     Private Sub btnBrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBrowse.Click
@@ -48,10 +49,126 @@ Public Class frmFileUpload
         lblUploadSpeed.Text = ""
     End Sub
 
+    ''' <summary>
+    ''' Sends each file in chunks through CompressByte and AppendChunkGZip, showing the progress after
+    ''' each chunk, then asks for the links and puts them into the mail being written.
+    ''' </summary>
+    Private Sub UploadFiles(ByVal UploadPath As String)
+        Const ciChunkSize As Integer = 262144
+        Dim proxy As New WebReference.FAWAPI
+        Dim wsCall As String = "UploadFiles"
+        Dim oItems As New List(Of WebReference.ItemDetails)
+        Dim lUploaded As Long = 0
+        Dim lSent As Long = 0
+        Dim dtStart As DateTime = Now
+        Dim dElapsed As Double
+        Dim sError As String = ""
+        Try
+            For i As Integer = 0 To lstFiles.Items.Count - 1
+                Dim sFileName As String = System.IO.Path.GetFileName(lstFiles.Items(i))
+                lblUploading.Text = sFileName
+                lblProgress.Text = "File " & (i + 1) & " of " & lstFiles.Items.Count
+                Using fs As New System.IO.FileStream(lstFiles.Items(i), System.IO.FileMode.Open, System.IO.FileAccess.Read)
+                    ' One chunk at least, so that an empty file is made too.
+                    Do
+                        Dim byteChunk(CInt(Math.Min(ciChunkSize, fs.Length - fs.Position)) - 1) As Byte
+                        fs.Read(byteChunk, 0, byteChunk.Length)
+                        Dim byteCompressed() As Byte = CompressByte(byteChunk, sError)
+                        If byteCompressed Is Nothing Then
+                            BackToFileList(sError)
+                            Exit Sub
+                        End If
+
+                        Dim oChunk As WebReference.AppendChunkResult
+                        Do
+                            oChunk = proxy.AppendChunkGZip(gsToken, UploadPath & sFileName, byteCompressed)
+                        Loop While oChunk.ErrorMessage <> "" AndAlso LoggedInAgain(oChunk.ErrorMessage)
+                        If oChunk.ErrorMessage <> "" Then
+                            BackToFileList(APIErrorSansNumericCode(oChunk.ErrorMessage))
+                            Exit Sub
+                        End If
+
+                        lUploaded += byteChunk.Length
+                        lSent += byteCompressed.Length
+                        dElapsed = Now.Subtract(dtStart).TotalMilliseconds
+                        lblElapsed.Text = FormatTime(dElapsed)
+                        If TotalSize > 0 Then
+                            ProgressBar1.Value = CInt(Math.Min(100, lUploaded * 100 \ TotalSize))
+                            lblPercentage.Text = ProgressBar1.Value & "%"
+                            If lUploaded > 0 Then lblTimeLeft.Text = FormatTime(dElapsed / lUploaded * Math.Max(0, TotalSize - lUploaded))
+                        End If
+                        lblUploaded.Text = SizeString(lUploaded) & " of " & SizeString(TotalSize)
+                        If dElapsed > 0 Then lblUploadSpeed.Text = SizeString(CLng(lUploaded * 1000 / dElapsed)) & "/sec"
+                        ' gzip made the chunks smaller than the files, so more is uploaded than is sent.
+                        speedBurst.Visible = (lSent < lUploaded)
+
+                        Application.DoEvents()
+                        If UploadCancelled Then
+                            BackToFileList("")
+                            Exit Sub
+                        End If
+                    Loop While fs.Position < fs.Length
+                End Using
+
+                Dim oItem As New WebReference.ItemDetails
+                oItem.Type = "File"
+                oItem.Path = UploadPath & sFileName
+                oItems.Add(oItem)
+            Next
+
+            Dim oLinks As WebReference.SendElinkResult
+            Do
+                oLinks = proxy.SendItemsELink(gsToken, oItems.ToArray, txtPassword.Text)
+            Loop While oLinks.ErrorMessage <> "" AndAlso LoggedInAgain(oLinks.ErrorMessage)
+            If oLinks.ErrorMessage <> "" Then
+                BackToFileList(APIErrorSansNumericCode(oLinks.ErrorMessage))
+                Exit Sub
+            End If
+
+            Dim sLinks As String = ""
+            For i As Integer = 0 To oLinks.ELinkURLs.Length - 1
+                sLinks &= System.IO.Path.GetFileName(oItems(i).Path) & ": " & oLinks.ELinkURLs(i).URL & vbCrLf
+            Next
+            Dim oMail As Object = Connect.applicationObject.ActiveInspector.CurrentItem
+            oMail.Body = sLinks & oMail.Body
+
+            Me.Close()
+        Catch ex As Exception
+            BackToFileList(wsCall & ":" & ControlChars.CrLf & ex.Message.ToString)
+        Finally
+            proxy = Nothing
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' After a timed-out token, logs in again as GetUploadPath does; True when there is a new token.
+    ''' </summary>
+    Private Function LoggedInAgain(ByVal ErrorMessage As String) As Boolean
+        If TokenTimedOut(ErrorMessage) Then
+            DoLogin(False)
+            Return gsToken <> ""
+        End If
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Shows the error, if any, and goes back from the progress view to the file list.
+    ''' </summary>
+    Private Sub BackToFileList(ByVal sError As String)
+        If sError <> "" Then
+            MessageBox.Show(sError, "Message from " & gsOrganizationName)
+        End If
+        panelProgress.Visible = False
+        lblCancelling.Visible = False
+        panelSelectFile.Visible = True
+        PanelPassword.Visible = True
+        Me.Text = sListTitle
+    End Sub
+
     Private Sub GetUploadPath(ByRef UploadPath As String)
         UploadPath = ""
 
-        Dim proxy As New WebReference.MELRATO
+        Dim proxy As New WebReference.FAWAPI
         Dim wsCall As String = "GetUploadPath"
         Dim sReply As WebReference.ClientGetUploadPathResult
         Try
@@ -93,6 +210,7 @@ Public Class frmFileUpload
         Dim bHasDomain As Boolean = False
 
         Me.Text = "Select Files to Share  (you are logged in as " & UCase(UserNameWithoutOrgID(gsUserName, iOrgPos, bHasDomain)) & ")"
+        sListTitle = Me.Text
 
         ProgressBar1.Minimum = 0
         ProgressBar1.Maximum = 100
