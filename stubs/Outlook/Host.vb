@@ -127,7 +127,7 @@ Namespace OutlookHost
         End Function
 
         Public Shared Sub ReportError(ByVal sWhere As String, ByVal ex As Exception)
-            Console.WriteLine("Outlook: add-in error in " & sWhere & ": " & ex.ToString())
+            Console.WriteLine("Outlook: add-in error in " & sWhere & ": " & ex.GetType().Name & ": " & ex.Message)
         End Sub
 
         ' Builds a ribbon from customUI markup: a tab page for each tab, a group box for each group and a
