@@ -58,6 +58,17 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub VersionInfoAndHowToUseOpenTheirWindows()
+        Dim frm As New frmLogin
+        frm.Show()
+        CallPrivate(frm, "VersionInfoLabel_LinkClicked", Nothing, Nothing)
+        Dim frmVersion As frmSplash = Application.OpenForms.OfType(Of frmSplash).Last(Function(f) f.Visible)
+        Assert.Equal("Version " & GetType(Connect).Assembly.GetName().Version.ToString, frmVersion.lblVersion.Text)
+        CallPrivate(frm, "HowToUseLabel_LinkClicked", Nothing, Nothing)
+        Assert.Contains("""Attach File Link""", OpenForm(Of frmOutlookAddinUsageNotes)().txtNotes.Text)
+    End Sub
+
+    <Fact>
     Public Sub RegistryKeepsWhatEachRememberChoiceAllows()
         Dim sRemember As String = "", sUserName As String = "", sPassword As String = ""
         gsUserName = "12:carol"
