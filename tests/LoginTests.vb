@@ -37,7 +37,7 @@ Public Class LoginTests
         Assert.NotEqual("carolpw", sPassword)
 
         ' Job 6: a new session logs in with the remembered values, straight to the upload form.
-        LoggedOutKeepingRegistry()
+        LoggedOut(False)
         DoLogin(True)
         Assert.NotEqual("", gsToken)
         Assert.Equal("12:carol", gsUserName)
@@ -156,13 +156,5 @@ Public Class LoginTests
         Assert.Equal("Bad login", APIErrorSansNumericCode("35085 Bad login"))
         Assert.Equal("35085 ", APIErrorSansNumericCode("35085 "))
         Assert.Equal("Token Bad login", APIErrorSansNumericCode("Token Bad login"))
-    End Sub
-
-    Private Sub LoggedOutKeepingRegistry()
-        gsToken = ""
-        gsUserName = ""
-        For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
-            oForm.Close()
-        Next
     End Sub
 End Class

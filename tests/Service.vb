@@ -43,10 +43,10 @@ Public Module TestHelpers
         Return oTarget.GetType().GetField("_" & sName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(oTarget)
     End Function
 
-    Public Sub LoggedOut()
+    Public Sub LoggedOut(Optional ByVal bForgetLogin As Boolean = True)
         gsToken = ""
         gsUserName = ""
-        SaveRegistryInfo(False, False, "")
+        If bForgetLogin Then SaveRegistryInfo(False, False, "")
         For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToList()
             oForm.Close()
         Next

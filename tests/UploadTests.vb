@@ -21,6 +21,7 @@ Public Class UploadTests
     Private Function AddFiles(ParamArray nSizes() As Integer) As List(Of String)
         Dim sFiles As New List(Of String)
         Dim oRandom As New Random(nSizes.Length)
+        Dim oTotalSize As Reflection.FieldInfo = frm.GetType().GetField("TotalSize", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
         For Each nSize As Integer In nSizes
             Dim sFile As String = Path.Combine(Path.GetTempPath(), "upload" & nSize & ".bin")
             Dim byteData(nSize - 1) As Byte
@@ -29,7 +30,7 @@ Public Class UploadTests
             File.WriteAllBytes(sFile, byteData)
             sFiles.Add(sFile)
             frm.lstFiles.Items.Add(sFile)
-            frm.GetType().GetField("TotalSize", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(frm, CLng(frm.GetType().GetField("TotalSize", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm)) + nSize)
+            oTotalSize.SetValue(frm, CLng(oTotalSize.GetValue(frm)) + nSize)
         Next
         Return sFiles
     End Function
