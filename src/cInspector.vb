@@ -26,8 +26,8 @@ Public Class cInspector
 
     Private Sub oMailItem_Close(ByRef Cancel As Boolean) Handles oMailItem.Close
         If Not oInspector.IsWordMail Then
-            Me.MyButton.Delete()
-            Me.MenuButton.Delete()
+            If Not Me.MyButton Is Nothing Then Me.MyButton.Delete()
+            If Not Me.MenuButton Is Nothing Then Me.MenuButton.Delete()
         End If
     End Sub
 

@@ -184,6 +184,7 @@ Module modReuse
 
         Catch ex As Exception
         Finally
+            If Not regKey Is Nothing Then regKey.Close()
             regKey = Nothing
         End Try
 
