@@ -141,7 +141,7 @@ Partial Public Class Connect
     Public Function GetImage(ByVal imageName As String) As stdole.IPictureDisp
         Dim resManager As System.Resources.ResourceManager = New System.Resources.ResourceManager("BribeLio.Resources", Me.GetType().Assembly)
         Dim buttonImage As Bitmap = resManager.GetObject(imageName)
-        Return (PictureConverter.ImageToPictureDisp(buttonImage))
+        Return PictureConverter.ImageToPictureDisp(buttonImage)
     End Function
 
 

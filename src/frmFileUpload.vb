@@ -134,7 +134,7 @@ Public Class frmFileUpload
 
             Me.Close()
         Catch ex As Exception
-            BackToFileList(wsCall & ":" & ControlChars.CrLf & ex.Message.ToString)
+            BackToFileList(wsCall & ":" & ControlChars.CrLf & ex.Message)
         Finally
             proxy = Nothing
         End Try
@@ -197,7 +197,7 @@ Public Class frmFileUpload
             UploadPath = sReply.UploadPath
             sReply = Nothing
         Catch ex As Exception
-            MessageBox.Show(wsCall & ":" & ControlChars.CrLf & ex.Message.ToString, "Message from " & gsOrganizationName)
+            MessageBox.Show(wsCall & ":" & ControlChars.CrLf & ex.Message, "Message from " & gsOrganizationName)
         Finally
             sReply = Nothing
             proxy = Nothing
@@ -263,13 +263,13 @@ Public Class frmFileUpload
 
 
         ' Hours
-        Hours = CInt(Math.Floor(CType(MilliSeconds / 3600000, Double)))
+        Hours = CInt(Math.Floor(MilliSeconds / 3600000))
         Result = Hours.ToString & "h"
         MilliSeconds -= Hours * 3600000
 
 
         ' Minutes
-        Minutes = CInt(Math.Floor(CType(MilliSeconds / (60000), Double)))
+        Minutes = CInt(Math.Floor(MilliSeconds / 60000))
         Item = Minutes.ToString
         If Item.Length = 1 Then Item = "0" & Item
         Result &= " " & Item & "m"
@@ -278,7 +278,7 @@ Public Class frmFileUpload
 
 
         ' Seconds
-        Seconds = CInt(Math.Floor(CType((MilliSeconds / 1000), Double)))
+        Seconds = CInt(Math.Floor(MilliSeconds / 1000))
         Item = Seconds.ToString
         If Item.Length = 1 Then Item = "0" & Item
         Result &= " " & Item & "s"

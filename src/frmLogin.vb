@@ -54,7 +54,7 @@ Public Class frmLogin
             Me.Close()
 
         Catch exc As Exception
-            MessageBox.Show(sProcName & ":" & ControlChars.CrLf & exc.Message.ToString, "Login Error")
+            MessageBox.Show(sProcName & ":" & ControlChars.CrLf & exc.Message, "Login Error")
         End Try
     End Sub
 

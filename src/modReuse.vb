@@ -81,7 +81,7 @@ Module modReuse
         Dim WDSKey As String = "YOUR-API-KEY"
 
         Dim FAW As New WebReference.FAWAPI
-        Dim oLogin As New WebReference.LoginResult
+        Dim oLogin As WebReference.LoginResult
         Dim OrgID As Int32
         Dim VError As String
         Dim PrivateSiteLogin As Boolean
@@ -193,7 +193,7 @@ Module modReuse
     Public Function CheckDLLVersion() As Boolean
         Try
             Dim FAW As New WebReference.FAWAPI
-            Dim oResult As New WebReference.ClientGetAddInVersionResult
+            Dim oResult As WebReference.ClientGetAddInVersionResult
 
             System.Net.ServicePointManager.ServerCertificateValidationCallback = AddressOf ValidateCertificate
 
@@ -240,7 +240,7 @@ Module modReuse
                 CheckDLLVersion = True
             End If
         Catch ex As Exception
-            LogMsg((System.Reflection.MethodBase.GetCurrentMethod.Name) & " caused an unexpected error.", ex.ToString)
+            LogMsg(System.Reflection.MethodBase.GetCurrentMethod.Name & " caused an unexpected error.", ex.ToString)
             MessageBox.Show("Unable to communicate with server. Please make sure you can browse to https://api.renvatia.com/fawapi.asmx using your web browser.", "Message from " & gsOrganizationName)
         End Try
     End Function
