@@ -19,7 +19,7 @@ Public Class frmDownload
                 Process.Start(FilePath)
 
             Else
-                MessageBox.Show(csChecksForError & ":" & Chr(13) & Chr(10) _
+                MessageBox.Show(csChecksForError & ":" & ControlChars.CrLf _
                     & "An error occurred while downloading the file. Please download and run the file from (" & URL & ") using your web browser.", _
                       "Message from" & gsOrganizationName)
             End If
@@ -63,7 +63,7 @@ Public Class frmDownload
             ' Set the flag that we are downloading
             isDownloading = True
         Catch exc As Exception
-            MessageBox.Show(cCaption & ":" & Chr(13) & Chr(10) _
+            MessageBox.Show(cCaption & ":" & ControlChars.CrLf _
                       & "An error occurred while downloading the file. Please download and run the file from (" & URL & ") using your web browser.", _
                         "Message from" & gsOrganizationName)
             Me.Close()

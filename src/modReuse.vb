@@ -115,9 +115,9 @@ Module modReuse
                 Dim sError As String
                 sError = oLogin.ErrorMessage
                 If Left(sError, 5) = "35085" Then
-                    sError = sError & vbCr + vbLf + vbCr + vbLf
+                    sError = sError & vbCrLf & vbCrLf
                     sError = sError & "If you are a Private site user, please prefix your username with your numeric private site ID followed by a colon."
-                    sError = sError & vbCr + vbLf & "The username should be in the format (999:USERNAME)."
+                    sError = sError & vbCrLf & "The username should be in the format (999:USERNAME)."
                 End If
                 Connect.frmSplash.Close()
                 MessageBox.Show(sError, "Message from " & gsOrganizationName)
