@@ -9,7 +9,7 @@ Public Class frmDownload
     Private Sub webClient_DownloadFileCompleted _
         (ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) _
         Handles webClient.DownloadFileCompleted
-        Const csChecksForError As String = "DownloadFileCompleted"
+        Const cCaption As String = "DownloadFileCompleted"
 
         isDownloading = False
         ' Detect if an error occurred during download, and if so warn the user.
@@ -19,7 +19,7 @@ Public Class frmDownload
                 Process.Start(FilePath)
 
             Else
-                MessageBox.Show(csChecksForError & ":" & ControlChars.CrLf _
+                MessageBox.Show(cCaption & ":" & ControlChars.CrLf _
                     & "An error occurred while downloading the file. Please download and run the file from (" & URL & ") using your web browser.", _
                       "Message from" & gsOrganizationName)
             End If

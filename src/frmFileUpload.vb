@@ -170,23 +170,23 @@ Public Class frmFileUpload
 
         Dim proxy As New WebReference.FAWAPI
         Dim wsCall As String = "GetUploadPath"
-        Dim sReply As WebReference.ClientGetUploadPathResult
+        Dim oReply As WebReference.ClientGetUploadPathResult
         Try
             ' Retry only when the token has timed out. DoLogin refreshes gsToken, and an empty
             ' token after login means the user gave up, so the error is shown and UploadPath stays
             ' empty.
             While True
-                sReply = proxy.ClientGetUploadPath(gsToken)
+                oReply = proxy.ClientGetUploadPath(gsToken)
 
-                If sReply.ErrorMessage <> "" Then
-                    If TokenTimedOut(sReply.ErrorMessage) Then
+                If oReply.ErrorMessage <> "" Then
+                    If TokenTimedOut(oReply.ErrorMessage) Then
                         DoLogin(False)
                         If gsToken = "" Then
-                            MessageBox.Show(sReply.ErrorMessage, "Message from " & gsOrganizationName)
+                            MessageBox.Show(oReply.ErrorMessage, "Message from " & gsOrganizationName)
                             Exit Sub
                         End If
                     Else
-                        MessageBox.Show(sReply.ErrorMessage, "Message from " & gsOrganizationName)
+                        MessageBox.Show(oReply.ErrorMessage, "Message from " & gsOrganizationName)
                         Exit Sub
                     End If
                 Else
@@ -194,22 +194,19 @@ Public Class frmFileUpload
                 End If
             End While
 
-            UploadPath = sReply.UploadPath
-            sReply = Nothing
+            UploadPath = oReply.UploadPath
+            oReply = Nothing
         Catch ex As Exception
             MessageBox.Show(wsCall & ":" & ControlChars.CrLf & ex.Message, "Message from " & gsOrganizationName)
         Finally
-            sReply = Nothing
+            oReply = Nothing
             proxy = Nothing
         End Try
 
     End Sub
 
     Private Sub frmFileUpload_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim iOrgPos As Integer = 0
-        Dim bHasDomain As Boolean = False
-
-        Me.Text = "Select Files to Share  (you are logged in as " & UCase(UserNameWithoutOrgID(gsUserName, iOrgPos, bHasDomain)) & ")"
+        Me.Text = "Select Files to Share  (you are logged in as " & UCase(UserNameWithoutOrgID(gsUserName)) & ")"
         sListTitle = Me.Text
 
         ProgressBar1.Minimum = 0
@@ -235,7 +232,7 @@ Public Class frmFileUpload
     ''' Binary units with one decimal, for example 1536 gives "1.5 KB" and 1048576 gives "1 MB".
     ''' </summary>
     Private Function SizeString(ByVal Size As Long) As String
-        Static FileSizeStr As String
+        Dim FileSizeStr As String
 
         If Size < 1024 Then
             FileSizeStr = Size.ToString & " bytes"
