@@ -11,65 +11,6 @@ Imports System.Xml.Serialization
 Namespace WebReference
     
     ''' <summary>
-    ''' Wire shape of the logout reply. The XML serializer matches incoming elements against the
-    ''' XmlType namespace, so changing that namespace makes every field read as its default. The
-    ''' Serializable attribute lets the object also go through runtime serialization.
-    ''' </summary>
-    <System.SerializableAttribute(),  _
-     System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "2.0.50727.3053"),  _
-     System.Diagnostics.DebuggerStepThroughAttribute(),  _
-     System.ComponentModel.DesignerCategoryAttribute("code"),  _
-     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://api.renvatia.com/")>  _
-    Public Class LogoutResult
-        
-        ''' <summary>
-        ''' Stays Nothing when the reply carries no error element. Callers must check for Nothing
-        ''' before using the text.
-        ''' </summary>
-        Private errorMessageField As String
-        
-        ''' <summary>
-        ''' Defaults to False. A reply that omits this element therefore reads as "not logged out",
-        ''' the same as an explicit failure.
-        ''' </summary>
-        Private loggedOutField As Boolean
-        
-        ''' <summary>
-        ''' The XML serializer needs a public parameterless constructor. Removing it or making it
-        ''' non-public makes deserializing this type fail at run time.
-        ''' </summary>
-        Public Sub New()
-            MyBase.New()
-        End Sub
-        
-        ''' <summary>
-        ''' With no XmlElement attribute, the property name is the element name on the wire.
-        ''' Renaming it silently drops the value on deserialization.
-        ''' </summary>
-        Public Property ErrorMessage() As String
-            Get
-                Return Me.errorMessageField
-            End Get
-            Set
-                Me.errorMessageField = value
-            End Set
-        End Property
-        
-        ''' <summary>
-        ''' Same naming rule as ErrorMessage: renaming this property stops the flag from being read
-        ''' and leaves it at False.
-        ''' </summary>
-        Public Property LoggedOut() As Boolean
-            Get
-                Return Me.loggedOutField
-            End Get
-            Set
-                Me.loggedOutField = value
-            End Set
-        End Property
-    End Class
-    
-    ''' <summary>
     ''' Handed to the completion handler of the background ListUserVolumes call. Result is usable
     ''' only when Error is Nothing and Cancelled is False. Every other CompletedEventArgs class in
     ''' this file follows the same pattern and differs only in its result type.
