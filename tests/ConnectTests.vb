@@ -1,4 +1,4 @@
-' Jobs 1, 2 and 3: the add-in loaded by the Outlook stand-in, its ribbon and its Outlook 2003
+' The add-in loaded by the Outlook stand-in, its ribbon and its Outlook 2003
 ' compose buttons, and the rules of cInspector.
 Imports System.Xml
 Imports Microsoft.Office.Interop.Outlook

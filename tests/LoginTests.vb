@@ -1,4 +1,4 @@
-' Jobs 4, 5 and 6: the version check, the login form and the remembered login, and the rules of
+' The version check, the login form and the remembered login, and the rules of
 ' modReuse that they rest on.
 <Collection("Service")>
 Public Class LoginTests
@@ -36,7 +36,7 @@ Public Class LoginTests
         Assert.NotEqual("", sPassword)
         Assert.NotEqual("carolpw", sPassword)
 
-        ' Job 6: a new session logs in with the remembered values, straight to the upload form.
+        ' A new session logs in with the remembered values, straight to the upload form.
         LoggedOut(False)
         DoLogin(True)
         Assert.NotEqual("", gsToken)

@@ -1,4 +1,4 @@
-' Jobs 7 and 8: the upload form, from the chosen files to the links in the mail, and the error log;
+' The upload form, from the chosen files to the links in the mail, and the error log;
 ' with the rules that they rest on.
 Imports System.IO
 Imports System.Net
